@@ -10,6 +10,10 @@ Imports System.Xml.Serialization
 
 Namespace arquivos
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub testeCompletedEventHandler(ByVal sender As Object, ByVal e As testeCompletedEventArgs)
+    
     ''' <summary>
     ''' Completion data for the teste operation, with the same Result rules as the Consultas event
     ''' args.
@@ -327,6 +331,10 @@ Namespace consultar
         End Function
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub ConsultaEmpresasCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultaEmpresasCompletedEventArgs)
+    
     ''' <summary>
     ''' Completion data for ConsultaEmpresasAsync; Result is the reply text.
     ''' </summary>
@@ -360,6 +368,10 @@ Namespace consultar
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub ConsultaUsuarioEmpresaCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultaUsuarioEmpresaCompletedEventArgs)
+    
     ''' <summary>
     ''' Completion data for ConsultaUsuarioEmpresaAsync, with the same Result rules as
     ''' ConsultaEmpresasCompletedEventArgs.
@@ -385,6 +397,10 @@ Namespace consultar
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub ConsultaObrigacoesCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultaObrigacoesCompletedEventArgs)
+    
     ''' <summary>
     ''' Completion data for ConsultaObrigacoesAsync, with the same Result rules.
     ''' </summary>
@@ -409,6 +425,10 @@ Namespace consultar
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub ConsultaEmpresaUsuarioObrigacaoCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultaEmpresaUsuarioObrigacaoCompletedEventArgs)
+    
     ''' <summary>
     ''' Completion data for ConsultaEmpresaUsuarioObrigacaoAsync, with the same Result rules.
     ''' </summary>
@@ -425,6 +445,60 @@ Namespace consultar
             Me.results = results
         End Sub
         
+        Public ReadOnly Property Result() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),String)
+            End Get
+        End Property
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub ConsultaEscritoriosCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultaEscritoriosCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class ConsultaEscritoriosCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        '''<remarks/>
+        Public ReadOnly Property Result() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),String)
+            End Get
+        End Property
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub ConsultaUsuarioEscritorioCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultaUsuarioEscritorioCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class ConsultaUsuarioEscritorioCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        '''<remarks/>
         Public ReadOnly Property Result() As String
             Get
                 Me.RaiseExceptionIfNecessary

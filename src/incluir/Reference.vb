@@ -304,6 +304,10 @@ Namespace incluir
         End Function
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub CadastraEmpresaCompletedEventHandler(ByVal sender As Object, ByVal e As CadastraEmpresaCompletedEventArgs)
+    
     ''' <summary>
     ''' Completion data for CadastraEmpresaAsync. Check Error and Cancelled before reading Result.
     ''' </summary>
@@ -332,6 +336,10 @@ Namespace incluir
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub CadastraObrigacaoCompletedEventHandler(ByVal sender As Object, ByVal e As CadastraObrigacaoCompletedEventArgs)
+    
     ''' <summary>
     ''' Completion data for CadastraObrigacaoAsync; Result follows the same rules as in
     ''' CadastraEmpresaCompletedEventArgs.
@@ -358,6 +366,10 @@ Namespace incluir
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub CadastraUsuarioEmpresaCompletedEventHandler(ByVal sender As Object, ByVal e As CadastraUsuarioEmpresaCompletedEventArgs)
+    
     ''' <summary>
     ''' Completion data for CadastraUsuarioEmpresaAsync; Result throws for a failed or cancelled
     ''' call.
@@ -382,6 +394,10 @@ Namespace incluir
             End Get
         End Property
     End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub CadastroEmpresaUsuarioObrigacaoCompletedEventHandler(ByVal sender As Object, ByVal e As CadastroEmpresaUsuarioObrigacaoCompletedEventArgs)
     
     ''' <summary>
     ''' Completion data for CadastroEmpresaUsuarioObrigacaoAsync; Result throws for a failed or
@@ -408,6 +424,10 @@ Namespace incluir
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub CadastraUsuarioEscritorioCompletedEventHandler(ByVal sender As Object, ByVal e As CadastraUsuarioEscritorioCompletedEventArgs)
+    
     ''' <summary>
     ''' Completion data for CadastraUsuarioEscritorioAsync; Result throws for a failed or cancelled
     ''' call.
@@ -425,6 +445,33 @@ Namespace incluir
             Me.results = results
         End Sub
         
+        Public ReadOnly Property Result() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),String)
+            End Get
+        End Property
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub CadastraEscritorioCompletedEventHandler(ByVal sender As Object, ByVal e As CadastraEscritorioCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class CadastraEscritorioCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        '''<remarks/>
         Public ReadOnly Property Result() As String
             Get
                 Me.RaiseExceptionIfNecessary
