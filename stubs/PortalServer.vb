@@ -170,8 +170,9 @@ Public Class PortalServer
     End Function
 
     Private Function Stored(args As Dictionary(Of String, String)) As StoredFile
-        If Not files.ContainsKey(FileName(args)) Then Throw Fault("Unknown file " & FileName(args))
-        Return files(FileName(args))
+        Dim file As StoredFile = Nothing
+        If Not files.TryGetValue(FileName(args), file) Then Throw Fault("Unknown file " & FileName(args))
+        Return file
     End Function
 
     Private Shared Function FileName(args As Dictionary(Of String, String)) As String
