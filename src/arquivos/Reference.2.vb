@@ -148,7 +148,8 @@ Namespace consultar
             ' style each parameter name becomes the XML element sent, so renaming a parameter
             ' changes the request.
             Dim results() As Object = Me.Invoke("ConsultaEmpresas", New Object() {escritorioCNPJ, empresa})
-            ' Element 0 holds the reply text; an empty reply element comes back as Nothing.
+            ' Element 0 holds the reply text; an empty reply element comes back as an empty
+            ' string, and a missing one as Nothing.
             Return CType(results(0),String)
         End Function
         
