@@ -8,42 +8,6 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace arquivos
-    
-    '''<remarks/>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
-    Public Delegate Sub testeCompletedEventHandler(ByVal sender As Object, ByVal e As testeCompletedEventArgs)
-    
-    ''' <summary>
-    ''' Completion data for the teste operation, with the same Result rules as the Consultas event
-    ''' args.
-    ''' </summary>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
-    Public Class testeCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
-        
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
-        End Sub
-        
-        Public ReadOnly Property Result() As String
-            Get
-                ' Throws on a cancelled or failed call, so results(0) is never read when results
-                ' may be missing.
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
-    End Class
-    
-End Namespace
-
-
 Namespace consultar
     
     ''' <summary>
